@@ -1,0 +1,30 @@
+Option Explicit On
+<Global.System.Runtime.InteropServices.ComVisible(False)>
+Public NotInheritable Class AboutBox1
+
+    Private Sub AboutBox1_Load(sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        ' Set the title of the form.
+        Dim applicationTitle As String
+        ' An empty Title falls back to the assembly name, with any extension stripped.
+        If My.Application.Info.Title <> "" Then
+            applicationTitle = My.Application.Info.Title
+        Else
+            applicationTitle = System.IO.Path.GetFileNameWithoutExtension(My.Application.Info.AssemblyName)
+        End If
+        Me.Text = String.Format("About {0}", applicationTitle)
+        ' Initialize all of the text displayed on the About Box.
+        Me.LabelProductName.Text = My.Application.Info.ProductName
+        Me.LabelVersion.Text = String.Format("Version {0}", My.Application.Info.Version.ToString)
+        Me.LabelCopyright.Text = My.Application.Info.Copyright
+        Me.LabelCompanyName.Text = My.Application.Info.CompanyName
+        Me.TextBoxDescription.Text = My.Application.Info.Description
+    End Sub
+
+    ''' <summary>
+    ''' Esc also closes the dialog, because OKButton is the form's CancelButton.
+    ''' </summary>
+    Private Sub OKButton_Click(sender As Object, e As System.EventArgs) Handles OKButton.Click
+        Me.Close()
+    End Sub
+
+End Class
