@@ -36,6 +36,8 @@ Public Class Control
         System.Windows.Forms.Application.EnableVisualStyles()
         'This call is required by the Windows Form Designer.
         InitializeComponent()
+        ' Mono closes a modal form as soon as DialogResult is set, before Click runs; the CancelButton's Click closes it instead.
+        cmdCancel.DialogResult = Windows.Forms.DialogResult.None
     End Sub
 
     ''' <summary>
@@ -341,12 +343,13 @@ Public Class Control
         End If
     End Sub
     ''' <summary>
-    ''' cmdCancel has CausesValidation False and DialogResult Cancel. So it closes the modal dialog
-    ''' without running any validator.
+    ''' cmdCancel has CausesValidation False. So it closes the modal dialog without running any
+    ''' validator.
     ''' </summary>
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
 
         OkayToExit = True
+        Close()
 
     End Sub
     Private Sub Control_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing

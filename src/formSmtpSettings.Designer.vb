@@ -115,7 +115,6 @@ Partial Class formSmtpSettings
         '
         'cmdApply
         '
-        Me.cmdApply.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.cmdApply.Font = New System.Drawing.Font("Arial", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
         Me.cmdApply.Location = New System.Drawing.Point(110, 364)
         Me.cmdApply.Name = "cmdApply"

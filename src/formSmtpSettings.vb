@@ -19,6 +19,8 @@ Partial Friend Class formSmtpSettings
         InitializeComponent
 
         'Add any initialization after the InitializeComponent() call.
+        ' Mono closes a modal form as soon as DialogResult is set, before Click runs; the CancelButton's Click closes it instead.
+        cmdCancel.DialogResult = Windows.Forms.DialogResult.None
 
     End Sub
 
@@ -49,7 +51,7 @@ Partial Friend Class formSmtpSettings
         bHtmlMailFormat = CheckBoxHtmlFormat.Checked
 
         OkayToExit = True
-        Close
+        DialogResult = Windows.Forms.DialogResult.OK
         
     End Sub
 

@@ -5,6 +5,8 @@ Partial Class formWorkstationSettings
 		MyBase.New()
 		'This call is required by the Windows Form Designer.
 		InitializeComponent()
+		' Mono closes a modal form as soon as DialogResult is set, before Click runs; the CancelButton's Click closes it instead.
+		cmdCancel.DialogResult = System.Windows.Forms.DialogResult.None
 	End Sub
 	'Form overrides dispose to clean up the component list.
 	<System.Diagnostics.DebuggerNonUserCode()> Protected Overloads Overrides Sub Dispose(ByVal Disposing As Boolean)
@@ -150,7 +152,6 @@ Partial Class formWorkstationSettings
         '
         'cmdApply
         '
-        Me.cmdApply.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.cmdApply.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cmdApply.Location = New System.Drawing.Point(84, 239)
         Me.cmdApply.Name = "cmdApply"

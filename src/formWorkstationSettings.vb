@@ -138,12 +138,13 @@ Friend Class formWorkstationSettings
         sNoRelocate = IIf(CheckBoxNoRelocate.Checked, "Yes", String.Empty)
 		' Set before Close so that FormClosing does not ask for confirmation.
 		OkayToExit = True
-		Me.Close()
+		Me.DialogResult = System.Windows.Forms.DialogResult.OK
 	End Sub
 	
 	Private Sub cmdCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCancel.Click
 		
 		OkayToExit = True
+		Me.Close()
 	End Sub
 
     Private Sub formWorkstationSettings_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing

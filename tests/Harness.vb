@@ -52,6 +52,7 @@ Friend Module Harness
         control.DisableHostName = True
         Dim failure As ExceptionDispatchInfo = Nothing
         Dim done As Integer = 0
+        Dim busy As Boolean = False
         Dim deadline As DateTime = DateTime.Now.AddSeconds(30)
         Dim timer As New Timer With {.Interval = 50}
         AddHandler timer.Tick,
@@ -61,13 +62,20 @@ Friend Module Harness
                 If failure Is Nothing AndAlso DateTime.Now > deadline Then failure = ExceptionDispatchInfo.Capture(New TimeoutException("step " & done & " did not run"))
                 If failure IsNot Nothing Then
                     If IsMessageBox(top) Then Buttons(top)(0).PerformClick() Else top.Close()
-                ElseIf done < steps.Length Then
+                ElseIf done < steps.Length AndAlso Not busy Then
+                    ' Posted, so that a step that opens a modal dialog returns the timer first.
+                    Dim [step] As Action(Of Form) = steps(done)
                     done += 1
-                    Try
-                        steps(done - 1)(top)
-                    Catch ex As Exception
-                        failure = ExceptionDispatchInfo.Capture(ex)
-                    End Try
+                    busy = True
+                    top.BeginInvoke(
+                        Sub()
+                            Try
+                                busy = False
+                                [step](top)
+                            Catch ex As Exception
+                                failure = ExceptionDispatchInfo.Capture(ex)
+                            End Try
+                        End Sub)
                 End If
             End Sub
         timer.Start()
