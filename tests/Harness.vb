@@ -58,25 +58,28 @@ Friend Module Harness
         AddHandler timer.Tick,
             Sub()
                 Dim top As Form = TopForm()
-                If top Is Nothing Then Return
-                If failure Is Nothing AndAlso DateTime.Now > deadline Then failure = ExceptionDispatchInfo.Capture(New TimeoutException("step " & done & " did not run"))
+                If top Is Nothing OrElse busy Then Return
+                If failure Is Nothing AndAlso DateTime.Now > deadline Then failure = ExceptionDispatchInfo.Capture(New TimeoutException("the dialog stayed open after step " & done))
+                Dim [step] As Action(Of Form)
                 If failure IsNot Nothing Then
-                    If IsMessageBox(top) Then Buttons(top)(0).PerformClick() Else top.Close()
-                ElseIf done < steps.Length AndAlso Not busy Then
-                    ' Posted, so that a step that opens a modal dialog returns the timer first.
-                    Dim [step] As Action(Of Form) = steps(done)
+                    [step] = AddressOf Dismiss
+                ElseIf done < steps.Length Then
+                    [step] = steps(done)
                     done += 1
-                    busy = True
-                    top.BeginInvoke(
-                        Sub()
-                            Try
-                                busy = False
-                                [step](top)
-                            Catch ex As Exception
-                                failure = ExceptionDispatchInfo.Capture(ex)
-                            End Try
-                        End Sub)
+                Else
+                    Return
                 End If
+                ' Posted, so that a step that opens a modal dialog returns the timer first.
+                busy = True
+                top.BeginInvoke(
+                    Sub()
+                        busy = False
+                        Try
+                            [step](top)
+                        Catch ex As Exception
+                            If failure Is Nothing Then failure = ExceptionDispatchInfo.Capture(ex)
+                        End Try
+                    End Sub)
             End Sub
         timer.Start()
         Dim result As Integer = control.ShowConfig()
@@ -85,6 +88,10 @@ Friend Module Harness
         Assert.Equal(steps.Length, done)
         Return result
     End Function
+
+    Sub Dismiss(form As Form)
+        If IsMessageBox(form) Then Buttons(form)(0).PerformClick() Else form.Close()
+    End Sub
 
     Function TopForm() As Form
         For i As Integer = Application.OpenForms.Count - 1 To 0 Step -1
