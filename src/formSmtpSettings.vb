@@ -296,6 +296,7 @@ Partial Friend Class formSmtpSettings
     Private Function FieldsHaveChanged() As Boolean
 
         Dim sSmtpServer As String = txtSmtpServer.Text
+        SmtpPort = 0
         GetSmtpPortFromAddress(sSmtpServer, SmtpPort)
 
         ' IIf and Or evaluate every comparison. Any single difference makes this True.

@@ -104,14 +104,17 @@ Public Class RuleTests
     <Fact>
     Public Sub EmailPort25IsStoredAsNoneThePasswordIsReadFromBase64AndABadSenderIsWarnedAbout()
         Store("Smtp Password", Convert.ToBase64String(Text.Encoding.ASCII.GetBytes("secret")))
-        Store("Smtp Address", "config@example.com")
+        Store("Smtp Server", "mail.example.com")
+        Store("Smtp Port", 587)
         ShowConfig(False, False,
             Sub(form) form.GetType().GetProperty("mnuEmail").GetValue(form).PerformClick(),
             Sub(form)
                 Assert.Equal("secret", Find(form, "txtPassword").Text)
-                Find(form, "txtUsername").Text = "user"
+                Dim server As TextBox = Find(form, "txtSmtpServer")
+                Assert.Equal("mail.example.com:587", server.Text)
+                server.Text = "mail.example.com"
                 Assert.True(Find(form, "cmdApply").Enabled)
-                Find(form, "txtUsername").Text = ""
+                server.Text = "mail.example.com:587"
                 Assert.False(Find(form, "cmdApply").Enabled)
             End Sub,
             Fill("txtSmtpServer", "mail.example.com:25", "txtFromAddress", "not an address"),
