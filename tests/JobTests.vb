@@ -30,6 +30,12 @@ Public Class JobTests
     <Fact>
     Public Sub Job2ApplySavesTheServerSettingsAndAsksForARestart()
         Dim result As Integer = ShowConfig(False, False,
+            Sub(form) GetType(TextBox).GetMethod("OnDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Find(form, "txtDirectory"), {EventArgs.Empty}),
+            Sub(form)
+                Dim controls As List(Of System.Windows.Forms.Control) = form.Controls.Cast(Of System.Windows.Forms.Control)().ToList()
+                Assert.Contains(controls, Function(c) c.Text = "Please select the Zalviren Starter Edition root directory")
+                DirectCast(controls.First(Function(c) c.Text = "Cancel"), Button).PerformClick()
+            End Sub,
             Fill("txtDirectory", "/srv/zalviren", "txtServerDrivePaths", "S:\data", "txtRealm", "42",
                  "_txtBroadcastAddress_0", "10", "_txtBroadcastAddress_1", "1", "_txtBroadcastAddress_2", "2", "_txtBroadcastAddress_3", "255",
                  "_txtSubnetMask_0", "255", "_txtSubnetMask_1", "255", "_txtSubnetMask_2", "0", "_txtSubnetMask_3", "0"),
