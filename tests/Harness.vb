@@ -121,6 +121,11 @@ Friend Module Harness
         Return Sub(form) Find(form, name).PerformClick()
     End Function
 
+    ''' <summary>Clicks a menu item of the main dialog.</summary>
+    Function Menu(name As String) As Action(Of Form)
+        Return Sub(form) form.GetType().GetProperty(name).GetValue(form).PerformClick()
+    End Function
+
     ''' <summary>Checks a message box's text and clicks its button that starts with the given text.</summary>
     Function Answer(textPart As String, Optional button As String = "OK") As Action(Of Form)
         Return Sub(form)

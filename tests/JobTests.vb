@@ -176,7 +176,7 @@ Public Class JobTests
         Store("Rows", "24")
         Store("Adapter", "0")
         Dim result As Integer = ShowConfig(False, False,
-            Sub(form) form.GetType().GetProperty("mnuWorkstation").GetValue(form).PerformClick(),
+            Menu("mnuWorkstation"),
             Sub(form)
                 Assert.Equal("Workstation Settings", form.Text)
                 Assert.Equal("24", Find(form, "txtRows").Text)
@@ -198,7 +198,7 @@ Public Class JobTests
         Store("Smtp Server", "old.example.com")
         Store("Adapter", "0")
         Dim result As Integer = ShowConfig(False, False,
-            Sub(form) form.GetType().GetProperty("mnuEmail").GetValue(form).PerformClick(),
+            Menu("mnuEmail"),
             Sub(form)
                 Assert.Equal("old.example.com", Find(form, "txtSmtpServer").Text)
                 Assert.False(Find(form, "cmdApply").Enabled)
@@ -222,7 +222,7 @@ Public Class JobTests
     Public Sub Job10EmailTestSendsAMessage()
         Using server As netDumbster.smtp.SimpleSmtpServer = netDumbster.smtp.SimpleSmtpServer.Start()
             ShowConfig(False, False,
-                Sub(form) form.GetType().GetProperty("mnuEmail").GetValue(form).PerformClick(),
+                Menu("mnuEmail"),
                 Fill("txtSmtpServer", "127.0.0.1:" & server.Configuration.Port, "txtFromAddress", "config@example.com", "TextBoxToAddress", "admin@example.com"),
                 Sub(form)
                     Assert.True(Find(form, "ButtonTest").Enabled)
@@ -241,7 +241,7 @@ Public Class JobTests
     <Fact>
     Public Sub Job11AboutBoxOpensFromTheHelpMenu()
         ShowConfig(False, False,
-            Sub(form) form.GetType().GetProperty("mnuHelpAbout").GetValue(form).PerformClick(),
+            Menu("mnuHelpAbout"),
             Sub(form)
                 Assert.Equal("About Zalviren Starter Edition Configuration", form.Text)
                 Assert.Equal("Zalviren Starter Edition", Find(form, "LabelProductName").Text)
@@ -253,7 +253,7 @@ Public Class JobTests
     <Fact>
     Public Sub Job12ClosingAsksAboutUnsavedChanges()
         Dim result As Integer = ShowConfig(False, False,
-            Sub(form) form.GetType().GetProperty("mnuWorkstation").GetValue(form).PerformClick(),
+            Menu("mnuWorkstation"),
             Fill("txtRows", "30"),
             Sub(form) form.Close(),
             Answer("Your changes have not been saved", "No"),

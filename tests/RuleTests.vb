@@ -85,7 +85,7 @@ Public Class RuleTests
         Store("Columns", "3")
         Store("No Relocate", "yes")
         ShowConfig(False, False,
-            Sub(form) form.GetType().GetProperty("mnuWorkstation").GetValue(form).PerformClick(),
+            Menu("mnuWorkstation"),
             Sub(form) Assert.True(Find(form, "CheckBoxNoRelocate").Checked),
             Fill("CheckBoxAutoStartWorkstation", True),
             Click("cmdApply"),
@@ -107,7 +107,7 @@ Public Class RuleTests
         Store("Smtp Server", "mail.example.com")
         Store("Smtp Port", 587)
         ShowConfig(False, False,
-            Sub(form) form.GetType().GetProperty("mnuEmail").GetValue(form).PerformClick(),
+            Menu("mnuEmail"),
             Sub(form)
                 Assert.Equal("secret", Find(form, "txtPassword").Text)
                 Dim server As TextBox = Find(form, "txtSmtpServer")
@@ -135,7 +135,7 @@ Public Class RuleTests
         Dim port As Integer = CType(listener.LocalEndpoint, Net.IPEndPoint).Port
         listener.Stop()
         ShowConfig(False, False,
-            Sub(form) form.GetType().GetProperty("mnuEmail").GetValue(form).PerformClick(),
+            Menu("mnuEmail"),
             Fill("txtSmtpServer", "127.0.0.1:" & port, "txtFromAddress", "config@example.com", "TextBoxToAddress", "admin@example.com"),
             Click("ButtonTest"),
             Answer("The test connection to the mail server failed. "),
