@@ -87,6 +87,8 @@ Public Class JobTests
 
     <Fact>
     Public Sub Job4AdvancedOptionsAreSaved()
+        Store("Directory", "/srv/zalviren")
+        Store("Adapter", "0")
         Dim result As Integer = ShowConfig(False, False,
             Sub(form)
                 Assert.False(Find(form, "cmbAdapter").Visible)
@@ -97,7 +99,7 @@ Public Class JobTests
                 Assert.Equal("1 - " & first, adapters.Items(0))
                 adapters.SelectedIndex = 0
             End Sub,
-            Fill("txtDirectory", "/srv/zalviren", "txtInstallFile", "setup.cfg", "textBoxHostName", "host1",
+            Fill("txtInstallFile", "setup.cfg", "textBoxHostName", "host1",
                  "CheckBoxAutoRun", True, "chkFastStartup", True, "chkDisableUpdates", True),
             Click("cmdApply"))
 

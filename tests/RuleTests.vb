@@ -71,6 +71,19 @@ Public Class RuleTests
     End Sub
 
     <Fact>
+    Public Sub UnreadableSettingsGiveAMessageAndFive()
+        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\Zalviren", False)
+        Dim folder As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), ".mono/registry/CurrentUser/software/zalviren")
+        IO.Directory.CreateDirectory(folder)
+        IO.File.WriteAllText(IO.Path.Combine(folder, "starter edition"), "")
+        Try
+            Assert.Equal(5, ShowConfig(False, False, Answer("An error occurred while trying to access the Zalviren Starter Edition configuration.")))
+        Finally
+            IO.File.Delete(IO.Path.Combine(folder, "starter edition"))
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub FirstUserRunWithoutAdminDefaultsOpensEmptyWithoutAMessage()
         Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\Zalviren", False)
         Assert.Equal(0, ShowConfig(False, False,
