@@ -261,6 +261,10 @@ Public Class JobTests
             Answer("Your changes have not been saved", "No"),
             Sub(form) Assert.Equal("Workstation Settings", form.Text),
             Click("cmdCancel"),
+            Menu("mnuEmail"),
+            Fill("txtUsername", "user"),
+            Sub(form) form.Close(),
+            Answer("Your changes have not been saved", "Yes"),
             Fill("txtDirectory", "/srv/changed"),
             Sub(form) form.Close(),
             Answer("Any changes you have made are not saved", "No"),
@@ -270,6 +274,7 @@ Public Class JobTests
         Assert.Equal(0, result)
         Assert.Null(Stored("Directory"))
         Assert.Null(Stored("Rows"))
+        Assert.Null(Stored("Smtp Username"))
     End Sub
 
     Private Shared Function KeyPress(box As TextBox, key As Char) As KeyPressEventArgs
