@@ -41,6 +41,13 @@ Friend Module Harness
         End Using
     End Sub
 
+    ''' <summary>The "Starter Edition" value of the HKCU Run key.</summary>
+    Function RunValue() As Object
+        Using run As RegistryKey = Registry.CurrentUser.OpenSubKey(RunKeyName)
+            Return run.GetValue("Starter Edition")
+        End Using
+    End Function
+
     ''' <summary>
     ''' Creates TalteTro.Control, sets its modes and calls ShowConfig. Each step runs once on the
     ''' form then on top, in order; a failed step answers every box and closes every form.

@@ -109,9 +109,7 @@ Public Class JobTests
         Assert.Equal("host1", Stored("Host Name"))
         Assert.Equal("1", Stored("Fast Startup"))
         Assert.Equal(1, Stored("Disable Software Updates"))
-        Using run As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(RunKeyName)
-            Assert.Equal("/srv/zalviren\Exe\Zalviren.exe", run.GetValue("Starter Edition"))
-        End Using
+        Assert.Equal("/srv/zalviren\Exe\Zalviren.exe", RunValue())
     End Sub
 
     <Fact>

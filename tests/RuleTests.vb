@@ -65,9 +65,7 @@ Public Class RuleTests
             Fill("CheckBoxAutoRun", False),
             Click("cmdApply"))
 
-        Using run As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(RunKeyName)
-            Assert.Null(run.GetValue("Starter Edition"))
-        End Using
+        Assert.Null(RunValue())
     End Sub
 
     <Fact>
