@@ -285,11 +285,13 @@ Public Class Control
         sDspShortTimeout = txtDSPShortTimeout.Text
         sDspLongTimeout = txtDSPLongTimeout.Text
 
-        RestartRequired = RestartRequired Or CBool(IIf(sAdapter <> (cmbAdapter.SelectedIndex + 1).ToString, True, False))
+        ' Stored 1-based. For example, SelectedIndex 0 is saved as "1". With no selection (-1) the
+        ' stored adapter is kept.
+        If cmbAdapter.SelectedIndex <> -1 Then
+            RestartRequired = RestartRequired Or CBool(IIf(sAdapter <> (cmbAdapter.SelectedIndex + 1).ToString, True, False))
 
-        ' Stored 1-based. For example, SelectedIndex 0 is saved as "1", and no selection (-1) is
-        ' saved as "0".
-        sAdapter = (cmbAdapter.SelectedIndex + 1).ToString
+            sAdapter = (cmbAdapter.SelectedIndex + 1).ToString
+        End If
 
         sInstallFile = txtInstallFile.Text
 

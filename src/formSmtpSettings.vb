@@ -35,9 +35,11 @@ Partial Friend Class formSmtpSettings
         If String.IsNullOrEmpty(txtFromAddress.Text) Then
             MessageBox.Show("The email address is blank.  A valid address must be specified to use email services.", _
                                  "Blank Email Address", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Return
         ElseIf Not IsValidEmail(txtFromAddress.Text) Then
             MessageBox.Show("The email address " & txtFromAddress.Text & " is not a valid email address.", _
                                  "Invalid Email Address", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Return
         End If
 
         ' GetSmtpPortFromAddress strips the port from sSmtpServer, so the saved server never
@@ -197,33 +199,33 @@ Partial Friend Class formSmtpSettings
 
             End If
 
-            Dim msg As New System.Net.Mail.MailMessage
-
-            With msg
-
-                .From = New System.Net.Mail.MailAddress(fromAddress)
-                .Subject = "Zalviren Starter Edition Mail Setup Test"
-                ' The test follows the checkbox as it is now, not the saved setting.
-                .IsBodyHtml = CheckBoxHtmlFormat.Checked
-                If (CheckBoxHtmlFormat.Checked) Then
-                    .Body = "<html><body><p style=""font-family: calibri,arial"">This is a test HTML formatted email message from the Zalviren Starter Edition Mail Setup application.</p>" & _
-                            "<p></p>" & _
-                            "<p></p>" & _
-                            "<p style=""font-family: calibri,arial; color:red"">Your mail settings are working correctly!</p>" & _
-                            "</body></html>"
-                Else
-                    .Body = "This is a test plain text formatted email message from the Zalviren Starter Edition Mail Setup application." & Environment.NewLine & Environment.NewLine & _
-                        "Your mail settings are working correctly!"
-                End If
-                Dim sToAddress As System.Net.Mail.MailAddressCollection = .To
-                sToAddress.Add(TextBoxToAddress.Text)
-                'put other recipients here if required, for tests not so much.
-
-            End With
-            'Be sure to wrap this is some error checking to make sure your username and password are ok and your servers
-            'address/port are ok.  OR you will be unhappy.
-
             Try
+                Dim msg As New System.Net.Mail.MailMessage
+
+                With msg
+
+                    .From = New System.Net.Mail.MailAddress(fromAddress)
+                    .Subject = "Zalviren Starter Edition Mail Setup Test"
+                    ' The test follows the checkbox as it is now, not the saved setting.
+                    .IsBodyHtml = CheckBoxHtmlFormat.Checked
+                    If (CheckBoxHtmlFormat.Checked) Then
+                        .Body = "<html><body><p style=""font-family: calibri,arial"">This is a test HTML formatted email message from the Zalviren Starter Edition Mail Setup application.</p>" & _
+                                "<p></p>" & _
+                                "<p></p>" & _
+                                "<p style=""font-family: calibri,arial; color:red"">Your mail settings are working correctly!</p>" & _
+                                "</body></html>"
+                    Else
+                        .Body = "This is a test plain text formatted email message from the Zalviren Starter Edition Mail Setup application." & Environment.NewLine & Environment.NewLine & _
+                            "Your mail settings are working correctly!"
+                    End If
+                    Dim sToAddress As System.Net.Mail.MailAddressCollection = .To
+                    sToAddress.Add(TextBoxToAddress.Text)
+                    'put other recipients here if required, for tests not so much.
+
+                End With
+                'Be sure to wrap this is some error checking to make sure your username and password are ok and your servers
+                'address/port are ok.  OR you will be unhappy.
+
                 mailClient.Send(msg)
                 Return True
 

@@ -249,6 +249,8 @@ Module moduleStarterEditionConfiguration
                 destinationSubKey = destinationKey.CreateSubKey(subKeyName)
 
                 M5CopyRegistryKey(sourceSubkey, destinationSubKey)
+                sourceSubkey.Close()
+                destinationSubKey.Close()
             Next
 
             Return True
@@ -389,56 +391,58 @@ Module moduleStarterEditionConfiguration
             Return False
         End If
 
-        If Not M5UpdateStringValue(applicationKey, "Broadcast Address", sBroadcastAddress) Then Return False
-        If Not M5UpdateStringValue(applicationKey, "Default Language", sLanguage) Then Return False
-        If Not M5UpdateStringValue(applicationKey, "Directory", sDirectory) Then Return False
-        If Not M5UpdateStringValue(applicationKey, "Server Drive Paths", sServerDrivePaths) Then Return False
-        If Not M5UpdateStringValue(applicationKey, "Realm", sRealm) Then Return False
-        If Not M5UpdateStringValue(applicationKey, "Subnet Mask", sSubnetMask) Then Return False
+        Try
+            If Not M5UpdateStringValue(applicationKey, "Broadcast Address", sBroadcastAddress) Then Return False
+            If Not M5UpdateStringValue(applicationKey, "Default Language", sLanguage) Then Return False
+            If Not M5UpdateStringValue(applicationKey, "Directory", sDirectory) Then Return False
+            If Not M5UpdateStringValue(applicationKey, "Server Drive Paths", sServerDrivePaths) Then Return False
+            If Not M5UpdateStringValue(applicationKey, "Realm", sRealm) Then Return False
+            If Not M5UpdateStringValue(applicationKey, "Subnet Mask", sSubnetMask) Then Return False
 
-        If bDiagnosticMode Then
-            If Not M5UpdateStringValue(applicationKey, "DSP Read Size", sDspReadSize) Then Return False
-            If Not M5UpdateStringValue(applicationKey, "DSP Write Size", sDspWriteSize) Then Return False
-            If Not M5UpdateStringValue(applicationKey, "DSP Short Timeout", sDspShortTimeout) Then Return False
-            If Not M5UpdateStringValue(applicationKey, "DSP Long Timeout", sDspLongTimeout) Then Return False
-            If Not M5UpdateStringValue(applicationKey, "Command Line", sCommandLine) Then Return False
-            If Not M5UpdateStringValue(applicationKey, "AM Message Level", sAmMessageLevel) Then Return False
-            If Not M5UpdateStringValue(applicationKey, "CA Debug Level", sCaDebugLevel) Then Return False
-            If Not M5UpdateStringValue(applicationKey, "DBS Trace Level", sDbsTraceLevel) Then Return False
-            If Not M5UpdateStringValue(applicationKey, "DXS Trace Level", sDxsTraceLevel) Then Return False
-            If Not M5UpdateStringValue(applicationKey, "FT Log", sFtLog) Then Return False
-            If Not M5UpdateStringValue(applicationKey, "Log Level", sLogLevel) Then Return False
-            If Not M5UpdateStringValue(applicationKey, "MMG Log", sMmgLog) Then Return False
-            If Not M5UpdateStringValue(applicationKey, "TraceLogging", sTraceLogging) Then Return False
-        End If
+            If bDiagnosticMode Then
+                If Not M5UpdateStringValue(applicationKey, "DSP Read Size", sDspReadSize) Then Return False
+                If Not M5UpdateStringValue(applicationKey, "DSP Write Size", sDspWriteSize) Then Return False
+                If Not M5UpdateStringValue(applicationKey, "DSP Short Timeout", sDspShortTimeout) Then Return False
+                If Not M5UpdateStringValue(applicationKey, "DSP Long Timeout", sDspLongTimeout) Then Return False
+                If Not M5UpdateStringValue(applicationKey, "Command Line", sCommandLine) Then Return False
+                If Not M5UpdateStringValue(applicationKey, "AM Message Level", sAmMessageLevel) Then Return False
+                If Not M5UpdateStringValue(applicationKey, "CA Debug Level", sCaDebugLevel) Then Return False
+                If Not M5UpdateStringValue(applicationKey, "DBS Trace Level", sDbsTraceLevel) Then Return False
+                If Not M5UpdateStringValue(applicationKey, "DXS Trace Level", sDxsTraceLevel) Then Return False
+                If Not M5UpdateStringValue(applicationKey, "FT Log", sFtLog) Then Return False
+                If Not M5UpdateStringValue(applicationKey, "Log Level", sLogLevel) Then Return False
+                If Not M5UpdateStringValue(applicationKey, "MMG Log", sMmgLog) Then Return False
+                If Not M5UpdateStringValue(applicationKey, "TraceLogging", sTraceLogging) Then Return False
+            End If
 
-        If Not M5UpdateStringValue(applicationKey, "Host Name", sHostName) Then Return False
-        If Not M5UpdateStringValue(applicationKey, "Rows", sScreenRows) Then Return False
-        If Not M5UpdateStringValue(applicationKey, "Columns", sScreenColumns) Then Return False
+            If Not M5UpdateStringValue(applicationKey, "Host Name", sHostName) Then Return False
+            If Not M5UpdateStringValue(applicationKey, "Rows", sScreenRows) Then Return False
+            If Not M5UpdateStringValue(applicationKey, "Columns", sScreenColumns) Then Return False
 
-        If Not M5UpdateLongValue(applicationKey, "Auto Start Workstation", CType(IIf(bAutoStartWorkstation, 1, 0), Long)) Then Return False
-        If Not M5UpdateStringValue(applicationKey, "Smtp Server", sSmtpServer) Then Return False
+            If Not M5UpdateLongValue(applicationKey, "Auto Start Workstation", CType(IIf(bAutoStartWorkstation, 1, 0), Long)) Then Return False
+            If Not M5UpdateStringValue(applicationKey, "Smtp Server", sSmtpServer) Then Return False
 
-        If uwSmtpPort = DEFAULT_SMTP_PORT Then
-            uwSmtpPort = 0
-        End If
+            If uwSmtpPort = DEFAULT_SMTP_PORT Then
+                uwSmtpPort = 0
+            End If
 
-        If Not M5UpdateLongValue(applicationKey, "Smtp Port", uwSmtpPort) Then Return False
-        If Not M5UpdateLongValue(applicationKey, "Smtp SSL", CType(IIf(bEnableSsl, 1, 0), Long)) Then Return False
-        If Not M5UpdateLongValue(applicationKey, "Mail Message Options", CType(IIf(bHtmlMailFormat, 1, 0), Long)) Then Return False
-        If Not M5UpdateStringValue(applicationKey, "Smtp Address", sFromAddress) Then Return False
-        If Not M5UpdateStringValue(applicationKey, "Smtp Username", sEmailUsername) Then Return False
-        sEmailPassword = Convert.ToBase64String(System.Text.Encoding.ASCII.GetBytes(sEmailPassword))
-        If Not M5UpdateStringValue(applicationKey, "Smtp Password", sEmailPassword) Then Return False
-        If Not M5UpdateLongValue(applicationKey, "Disable Software Updates", CType(IIf(bDisableSoftwareUpdates, 1, 0), Long)) Then Return False
-        If Not M5UpdateStringValue(applicationKey, "Check File System", sCheckFileSystem) Then Return False
-        If Not M5UpdateStringValue(applicationKey, "Static RWS Config", sStaticRWSConfig) Then Return False
-        If Not M5UpdateStringValue(applicationKey, "Adapter", sAdapter) Then Return False
-        If Not M5UpdateStringValue(applicationKey, "Install File", sInstallFile) Then Return False
-        If Not M5UpdateStringValue(applicationKey, "Fast Startup", sFastStartup) Then Return False
-        If Not M5UpdateStringValue(applicationKey, "No Relocate", sNoRelocate) Then Return False
-
-        applicationKey.Close()
+            If Not M5UpdateLongValue(applicationKey, "Smtp Port", uwSmtpPort) Then Return False
+            If Not M5UpdateLongValue(applicationKey, "Smtp SSL", CType(IIf(bEnableSsl, 1, 0), Long)) Then Return False
+            If Not M5UpdateLongValue(applicationKey, "Mail Message Options", CType(IIf(bHtmlMailFormat, 1, 0), Long)) Then Return False
+            If Not M5UpdateStringValue(applicationKey, "Smtp Address", sFromAddress) Then Return False
+            If Not M5UpdateStringValue(applicationKey, "Smtp Username", sEmailUsername) Then Return False
+            Dim sEncryptedPassword As String = Convert.ToBase64String(System.Text.Encoding.ASCII.GetBytes(sEmailPassword))
+            If Not M5UpdateStringValue(applicationKey, "Smtp Password", sEncryptedPassword) Then Return False
+            If Not M5UpdateLongValue(applicationKey, "Disable Software Updates", CType(IIf(bDisableSoftwareUpdates, 1, 0), Long)) Then Return False
+            If Not M5UpdateStringValue(applicationKey, "Check File System", sCheckFileSystem) Then Return False
+            If Not M5UpdateStringValue(applicationKey, "Static RWS Config", sStaticRWSConfig) Then Return False
+            If Not M5UpdateStringValue(applicationKey, "Adapter", sAdapter) Then Return False
+            If Not M5UpdateStringValue(applicationKey, "Install File", sInstallFile) Then Return False
+            If Not M5UpdateStringValue(applicationKey, "Fast Startup", sFastStartup) Then Return False
+            If Not M5UpdateStringValue(applicationKey, "No Relocate", sNoRelocate) Then Return False
+        Finally
+            applicationKey.Close()
+        End Try
 
         Dim stringValue As String = CStr(IIf(bAutoStartServer, sDirectory + "\Exe\" + gsTARGET_APP_EXE, String.Empty))
 

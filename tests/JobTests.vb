@@ -132,7 +132,7 @@ Public Class JobTests
             Fill("txtDSPShortTimeout", ""),
             Click("cmdApply"))
 
-        Assert.Equal(-1, result)
+        Assert.Equal(0, result)
         Assert.Null(Stored("DSP Write Size"))
         Assert.Null(Stored("DSP Short Timeout"))
         Assert.Equal("1024", Stored("DSP Read Size"))

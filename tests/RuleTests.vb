@@ -113,7 +113,7 @@ Public Class RuleTests
     End Sub
 
     <Fact>
-    Public Sub EmailPort25IsStoredAsNoneThePasswordIsReadFromBase64AndABadSenderIsWarnedAbout()
+    Public Sub EmailPort25IsStoredAsNoneThePasswordIsReadFromBase64AndABlankOrBadSenderIsRefused()
         Store("Smtp Password", Convert.ToBase64String(Text.Encoding.ASCII.GetBytes("secret")))
         Store("Smtp Server", "mail.example.com")
         Store("Smtp Port", 587)
@@ -131,11 +131,30 @@ Public Class RuleTests
             Fill("txtSmtpServer", "mail.example.com:25", "txtFromAddress", "not an address"),
             Click("cmdApply"),
             Answer("is not a valid email address"),
+            Fill("txtFromAddress", ""),
+            Click("cmdApply"),
+            Answer("The email address is blank"),
+            Fill("txtFromAddress", "config@example.com"),
+            Click("cmdApply"),
             Click("cmdApply"))
 
         Assert.Equal("mail.example.com", Stored("Smtp Server"))
         Assert.Null(Stored("Smtp Port"))
-        Assert.Equal("not an address", Stored("Smtp Address"))
+        Assert.Equal("config@example.com", Stored("Smtp Address"))
+        Assert.Equal(Convert.ToBase64String(Text.Encoding.ASCII.GetBytes("secret")), Stored("Smtp Password"))
+    End Sub
+
+    <Fact>
+    Public Sub ASaveThatFailsAtTheRunKeyStoresThePasswordEncodedOnceOnTheNextTry()
+        Store("Smtp Password", Convert.ToBase64String(Text.Encoding.ASCII.GetBytes("secret")))
+        ShowConfig(False, False,
+            Sub(form) Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree(RunKeyName),
+            Click("cmdApply"),
+            Answer("Unable to open the key"),
+            Click("cmdApply"),
+            Answer("Unable to open the key"),
+            Click("cmdCancel"))
+
         Assert.Equal(Convert.ToBase64String(Text.Encoding.ASCII.GetBytes("secret")), Stored("Smtp Password"))
     End Sub
 
@@ -147,7 +166,10 @@ Public Class RuleTests
         listener.Stop()
         ShowConfig(False, False,
             Menu("mnuEmail"),
-            Fill("txtSmtpServer", "127.0.0.1:" & port, "txtFromAddress", "config@example.com", "TextBoxToAddress", "admin@example.com"),
+            Fill("txtSmtpServer", "127.0.0.1:" & port, "txtFromAddress", "config@example.com junk", "TextBoxToAddress", "admin@example.com"),
+            Click("ButtonTest"),
+            Answer("The test connection to the mail server failed. "),
+            Fill("txtFromAddress", "config@example.com"),
             Click("ButtonTest"),
             Answer("The test connection to the mail server failed. "),
             Click("cmdCancel"),

@@ -136,8 +136,9 @@ Namespace DnsUtils
                 ptrCurrent = MxRec.pNext
             End While
 
-            ' All names are copied into managed strings before the native list is released.
-            DnsRecordListFree(ptrDefault, 0)
+            ' All names are copied into managed strings before the native list is released. Free
+            ' type 1 releases every record of the list and its strings.
+            DnsRecordListFree(ptrDefault, 1)
             Dim array As String() = DirectCast(list.ToArray(GetType(String)), String())
             Return array
         End Function
