@@ -50,10 +50,8 @@ Public Class Control
             Dim assembly As System.Reflection.Assembly
             assembly = System.Reflection.Assembly.LoadFile(System.Reflection.Assembly.GetExecutingAssembly.Location)
 
-            Dim registered As Boolean
-
             Dim RegistrationServices As New System.Runtime.InteropServices.RegistrationServices
-            registered = RegistrationServices.RegisterAssembly(assembly, System.Runtime.InteropServices.AssemblyRegistrationFlags.SetCodeBase)
+            RegistrationServices.RegisterAssembly(assembly, System.Runtime.InteropServices.AssemblyRegistrationFlags.SetCodeBase)
 
             Return S_OK
 
@@ -73,10 +71,8 @@ Public Class Control
             Dim assembly As System.Reflection.Assembly
             assembly = System.Reflection.Assembly.LoadFile(System.Reflection.Assembly.GetExecutingAssembly.Location)
 
-            Dim registered As Boolean
-
             Dim RegistrationServices As New System.Runtime.InteropServices.RegistrationServices
-            registered = RegistrationServices.UnregisterAssembly(assembly)
+            RegistrationServices.UnregisterAssembly(assembly)
 
             Return S_OK
 
@@ -93,11 +89,7 @@ Public Class Control
     ''' </summary>
     Public Function ShowConfig() As Integer
 
-        Dim result As Integer
-
-        result = DisplayConfigurationForm()
-
-        ShowConfig = result
+        Return DisplayConfigurationForm()
 
     End Function
 
@@ -132,16 +124,16 @@ Public Class Control
 #Region "Menu and Control Events"
     Private Sub mnuWorkstation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuWorkstation.Click
 
-        Dim SmtpSettings As New formWorkstationSettings
+        Dim WorkstationSettings As New formWorkstationSettings
 
         ' Apply stays enabled once any sub-dialog returns OK. It is never turned off here.
-        cmdApply.Enabled = cmdApply.Enabled Or CBool(IIf(SmtpSettings.ShowDialog = Windows.Forms.DialogResult.OK, True, False))
+        cmdApply.Enabled = cmdApply.Enabled Or (WorkstationSettings.ShowDialog = Windows.Forms.DialogResult.OK)
 
     End Sub
     Sub mnuEmail_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuEmail.Click
         Dim SmtpSettings As New formSmtpSettings
 
-        cmdApply.Enabled = cmdApply.Enabled Or CBool(IIf(SmtpSettings.ShowDialog() = Windows.Forms.DialogResult.OK, True, False))
+        cmdApply.Enabled = cmdApply.Enabled Or (SmtpSettings.ShowDialog() = Windows.Forms.DialogResult.OK)
 
     End Sub
     Sub mnuHelpAbout_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuHelpAbout.Click
@@ -253,21 +245,21 @@ Public Class Control
         ' RestartRequired only accumulates. It is raised by broadcast address, directory, drive
         ' paths, realm, subnet mask and adapter. All other fields are saved without requesting a
         ' restart.
-        RestartRequired = RestartRequired Or CBool(IIf(sBroadcastAddress <> IPString, True, False))
+        RestartRequired = RestartRequired Or (sBroadcastAddress <> IPString)
 
         sBroadcastAddress = IPString
 
         sLanguage = cmbLanguage.Text
 
-        RestartRequired = RestartRequired Or CBool(IIf(sDirectory <> txtDirectory.Text, True, False))
+        RestartRequired = RestartRequired Or (sDirectory <> txtDirectory.Text)
 
         sDirectory = txtDirectory.Text
 
-        RestartRequired = RestartRequired Or CBool(IIf(sServerDrivePaths <> txtServerDrivePaths.Text, True, False))
+        RestartRequired = RestartRequired Or (sServerDrivePaths <> txtServerDrivePaths.Text)
 
         sServerDrivePaths = txtServerDrivePaths.Text
 
-        RestartRequired = RestartRequired Or CBool(IIf(sRealm <> txtRealm.Text, True, False))
+        RestartRequired = RestartRequired Or (sRealm <> txtRealm.Text)
 
         sRealm = txtRealm.Text
 
@@ -276,7 +268,7 @@ Public Class Control
 
         If IPString = "..." Then IPString = String.Empty
 
-        RestartRequired = RestartRequired Or CBool(IIf(sSubnetMask <> IPString, True, False))
+        RestartRequired = RestartRequired Or (sSubnetMask <> IPString)
 
         sSubnetMask = IPString
 
@@ -288,7 +280,7 @@ Public Class Control
         ' Stored 1-based. For example, SelectedIndex 0 is saved as "1". With no selection (-1) the
         ' stored adapter is kept.
         If cmbAdapter.SelectedIndex <> -1 Then
-            RestartRequired = RestartRequired Or CBool(IIf(sAdapter <> (cmbAdapter.SelectedIndex + 1).ToString, True, False))
+            RestartRequired = RestartRequired Or (sAdapter <> (cmbAdapter.SelectedIndex + 1).ToString)
 
             sAdapter = (cmbAdapter.SelectedIndex + 1).ToString
         End If
@@ -357,7 +349,7 @@ Public Class Control
     Private Sub Control_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Answering No cancels the close and keeps the edits on screen.
         If OkayToExit = False And cmdApply.Enabled = True Then
-            e.Cancel = CBool(IIf(MessageBox.Show("Any changes you have made are not saved.  Are you sure you want to exit?", "Confirm Exit", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No, True, False))
+            e.Cancel = MessageBox.Show("Any changes you have made are not saved.  Are you sure you want to exit?", "Confirm Exit", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No
         End If
     End Sub
     Private Sub txtDSPReadSize_Validating(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtDSPReadSize.Validating
@@ -365,7 +357,7 @@ Public Class Control
         ' value is cleared and focus is kept.
         If ((Not IsNumeric(txtDSPReadSize.Text)) Or (Val(txtDSPReadSize.Text) < 1024) Or (Val(txtDSPReadSize.Text) > 8192)) And txtDSPReadSize.Text <> "" Then
             If bFormLoad = False Then
-                MsgBox("DSP Read Size value out of range or invalid.  Please enter a number between 1024 and 8192 or leave blank.", 48 + 0, "Invalid Entry")
+                MsgBox("DSP Read Size value out of range or invalid.  Please enter a number between 1024 and 8192 or leave blank.", MsgBoxStyle.Exclamation, "Invalid Entry")
             End If
             txtDSPReadSize.Text = ""
             txtDSPReadSize.Focus()
@@ -375,15 +367,15 @@ Public Class Control
         End If
     End Sub
     Private Sub txtDSPReadSize_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDSPReadSize.KeyPress
-        ' Only digits and backspace (8) pass. Other keys are replaced.
-        If Not (IsNumeric(e.KeyChar)) And Not e.KeyChar = Convert.ToChar(8) Then
+        ' Only digits and backspace pass. Other keys are replaced.
+        If Not (IsNumeric(e.KeyChar)) And Not e.KeyChar = ControlChars.Back Then
             e.KeyChar = ""
         End If
     End Sub
     Private Sub txtDSPWriteSize_Validating(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtDSPWriteSize.Validating
         If ((Not IsNumeric(txtDSPWriteSize.Text)) Or (Val(txtDSPWriteSize.Text) < 1024) Or (Val(txtDSPWriteSize.Text) > 8192)) And txtDSPWriteSize.Text <> "" Then
             If bFormLoad = False Then
-                MsgBox("DSP Write Size value out of range or invalid.  Please enter a number between 1024 and 8192 or leave blank.", 48 + 0, "Invalid Entry")
+                MsgBox("DSP Write Size value out of range or invalid.  Please enter a number between 1024 and 8192 or leave blank.", MsgBoxStyle.Exclamation, "Invalid Entry")
             End If
             txtDSPWriteSize.Text = ""
             txtDSPWriteSize.Focus()
@@ -393,12 +385,12 @@ Public Class Control
         End If
     End Sub
     Private Sub txtDSPWriteSize_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDSPWriteSize.KeyPress
-        If Not (IsNumeric(e.KeyChar)) And Not e.KeyChar = Convert.ToChar(8) Then
+        If Not (IsNumeric(e.KeyChar)) And Not e.KeyChar = ControlChars.Back Then
             e.KeyChar = ""
         End If
     End Sub
     Private Sub txtDSPShortTimeout_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDSPShortTimeout.KeyPress
-        If Not (IsNumeric(e.KeyChar)) And Not e.KeyChar = Convert.ToChar(8) Then
+        If Not (IsNumeric(e.KeyChar)) And Not e.KeyChar = ControlChars.Back Then
             e.KeyChar = ""
         End If
     End Sub
@@ -407,7 +399,7 @@ Public Class Control
         ' same range.
         If ((Not IsNumeric(txtDSPShortTimeout.Text)) Or (Val(txtDSPShortTimeout.Text) < 2000) Or (Val(txtDSPShortTimeout.Text) > 60000)) And txtDSPShortTimeout.Text <> "" Then
             If bFormLoad = False Then
-                MsgBox("DSP Short Timeout value out of range or invalid.  Please enter a number between 2000 and 60000 or leave blank.", 48 + 0, "Invalid Entry")
+                MsgBox("DSP Short Timeout value out of range or invalid.  Please enter a number between 2000 and 60000 or leave blank.", MsgBoxStyle.Exclamation, "Invalid Entry")
             End If
             txtDSPShortTimeout.Text = ""
             txtDSPShortTimeout.Focus()
@@ -417,14 +409,14 @@ Public Class Control
         End If
     End Sub
     Private Sub txtDSPLongTimeout_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDSPLongTimeout.KeyPress
-        If Not (IsNumeric(e.KeyChar)) And Not e.KeyChar = Convert.ToChar(8) Then
+        If Not (IsNumeric(e.KeyChar)) And Not e.KeyChar = ControlChars.Back Then
             e.KeyChar = ""
         End If
     End Sub
     Private Sub txtDSPLongTimeout_Validating(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtDSPLongTimeout.Validating
         If ((Not IsNumeric(txtDSPLongTimeout.Text)) Or (Val(txtDSPLongTimeout.Text) < 2000) Or (Val(txtDSPLongTimeout.Text) > 60000)) And txtDSPLongTimeout.Text <> "" Then
             If bFormLoad = False Then
-                MsgBox("DSP Long Timeout value out of range or invalid.  Please enter a number between 2000 and 60000 or leave blank.", 48 + 0, "Invalid Entry")
+                MsgBox("DSP Long Timeout value out of range or invalid.  Please enter a number between 2000 and 60000 or leave blank.", MsgBoxStyle.Exclamation, "Invalid Entry")
             End If
             txtDSPLongTimeout.Text = ""
             txtDSPLongTimeout.Focus()
@@ -504,12 +496,12 @@ Public Class Control
 
             If bFormLoad = False Then
 
-                MsgBox("IP address value out of range or invalid.  Please enter a number between 0 and 255.", 48 + 0, "Invalid Entry")
+                MsgBox("IP address value out of range or invalid.  Please enter a number between 0 and 255.", MsgBoxStyle.Exclamation, "Invalid Entry")
 
             End If
 
             ' An invalid octet, such as "300", is replaced with "255" and focus stays on the box.
-            txt.Text = "255"
+            txt.Text = gsDefaultOctet
             txt.Focus()
 
             e.Cancel = True
@@ -523,9 +515,9 @@ Public Class Control
     Private Sub IPAddress_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles _txtBroadcastAddress_0.KeyPress, _txtBroadcastAddress_1.KeyPress, _txtBroadcastAddress_2.KeyPress, _
                                                        _txtBroadcastAddress_3.KeyPress, _txtSubnetMask_0.KeyPress, _txtSubnetMask_1.KeyPress, _txtSubnetMask_2.KeyPress, _txtSubnetMask_3.KeyPress
 
-        ' Digits, backspace (8) and period (46) pass. The period is what triggers the move to the
+        ' Digits, backspace and period pass. The period is what triggers the move to the
         ' next box.
-        If Not (IsNumeric(e.KeyChar)) And Not e.KeyChar = Convert.ToChar(8) And Not e.KeyChar = Convert.ToChar(46) Then
+        If Not (IsNumeric(e.KeyChar)) And Not e.KeyChar = ControlChars.Back And Not e.KeyChar = "."c Then
 
             e.KeyChar = ""
 
@@ -547,9 +539,9 @@ Public Class Control
         ' Realm must be 1 to 65535. MaxLength 5 keeps typed input to five digits.
         If (Not IsNumeric(txtRealm.Text)) Or (Val(txtRealm.Text) > 65535) Or (Val(txtRealm.Text) < 1) Then
             If bFormLoad = False Then
-                MsgBox("Realm value out of range or invalid.  Please enter a number between 1 and 65535.", 48 + 0, "Invalid Entry")
+                MsgBox("Realm value out of range or invalid.  Please enter a number between 1 and 65535.", MsgBoxStyle.Exclamation, "Invalid Entry")
             End If
-            txtRealm.Text = "1"
+            txtRealm.Text = gsRealm
             txtRealm.Focus()
             e.Cancel = True
         Else
@@ -561,7 +553,7 @@ Public Class Control
         If e.KeyChar = Convert.ToChar(1) Then
             txtRealm.SelectAll()
             e.Handled = True
-        ElseIf Not (IsNumeric(e.KeyChar)) And Not e.KeyChar = Convert.ToChar(8) Then
+        ElseIf Not (IsNumeric(e.KeyChar)) And Not e.KeyChar = ControlChars.Back Then
             e.KeyChar = ""
             e.Handled = True
         End If
@@ -590,7 +582,7 @@ Public Class Control
 #End Region
 
 #Region "Control Methods"
-    Sub formServerConfiguration_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+    Sub Control_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         ' do nothing. 
     End Sub
     Function DisplayConfigurationForm() As Integer
@@ -601,9 +593,9 @@ Public Class Control
 
             Hide()
 
-            MsgBox("The " & My.Application.Info.Title & " tool must be run as an Administrator to use Admin Mode.", Microsoft.VisualBasic.MsgBoxStyle.Critical, "Administrator Rights Required")
+            MsgBox("The " & My.Application.Info.Title & " tool must be run as an Administrator to use Admin Mode.", MsgBoxStyle.Critical, "Administrator Rights Required")
 
-            Return 5
+            Return ERROR_ACCESS_DENIED
 
         End If
 
@@ -617,10 +609,10 @@ Public Class Control
         ' Read the configuration data 
         If Not QueryConfigurationData() Then
 
-            MsgBox("An error occurred while trying to access the Zalviren Starter Edition configuration.", 16, "Zalviren Starter Edition Configuration Error")
+            MsgBox("An error occurred while trying to access the Zalviren Starter Edition configuration.", MsgBoxStyle.Critical, "Zalviren Starter Edition Configuration Error")
 
             Hide()
-            Return 5
+            Return ERROR_ACCESS_DENIED
 
         End If
 
@@ -690,20 +682,20 @@ Public Class Control
         ' 1-based sAdapter.
         Dim addressList() As IPAddress = Array.FindAll(Dns.GetHostEntry(String.Empty).AddressList, Function(a) a.AddressFamily = AddressFamily.InterNetwork)
 
-        Dim viewValue As Integer = 0
-        For viewValue = 0 To addressList.Length - 1
+        Dim addressIndex As Integer = 0
+        For addressIndex = 0 To addressList.Length - 1
 
-            cmbAdapter.Items.Add(String.Format("{0} - {1}", viewValue + 1, addressList(viewValue).ToString))
+            cmbAdapter.Items.Add(String.Format("{0} - {1}", addressIndex + 1, addressList(addressIndex).ToString))
 
         Next
 
         'display installed adapter
-        Dim ininResult As Integer = Convert.ToInt32(sAdapter)
+        Dim adapterNumber As Integer = Convert.ToInt32(sAdapter)
         ' Selection is allowed when there is more than one address, or when the stored index
         ' points past the list. For example, sAdapter "3" with two addresses enables the box, and
         ' the index assignment fails and is skipped.
-        cmbAdapter.Enabled = (CBool(IIf(addressList.Length > 1, True, False))) Or (ininResult > addressList.Length)
-        cmbAdapter.SelectedIndex = ininResult - 1
+        cmbAdapter.Enabled = (addressList.Length > 1) Or (adapterNumber > addressList.Length)
+        cmbAdapter.SelectedIndex = adapterNumber - 1
 
         txtInstallFile.Text = sInstallFile
 
@@ -726,8 +718,8 @@ Public Class Control
 
         chkDisableUpdates.Checked = bDisableSoftwareUpdates
 
-        chkTraceLogging.Checked = CBool(IIf(CShort(sTraceLogging), True, False))
-        chkFastStartup.Checked = CBool(IIf(CShort(sFastStartup), True, False))
+        chkTraceLogging.Checked = CBool(CShort(sTraceLogging))
+        chkFastStartup.Checked = CBool(CShort(sFastStartup))
         CheckBoxAutoRun.Checked = bAutoStartServer
 
         ' Outside diagnostic mode the tab is removed for good. Otherwise it is kept in
