@@ -76,7 +76,7 @@ Module moduleStarterEditionConfiguration
 
     Function M5OpenApplicationKey(ByRef applicationName As String, Optional ByVal adminMode As Boolean = False) As RegistryKey
         ' set up root as HKEY_LOCAL_MACHINE for admin, HKEY_CURRENT_USER for user
-        Dim root As RegistryKey = CType(IIf(adminMode, Registry.LocalMachine, Registry.CurrentUser), RegistryKey)
+        Dim root As RegistryKey = If(adminMode, Registry.LocalMachine, Registry.CurrentUser)
         Dim applicationKeyName As String = "Software\Zalviren\" + applicationName
 
         Try
@@ -261,7 +261,7 @@ Module moduleStarterEditionConfiguration
     End Function
 
     Function M5GetRunValue(Optional ByRef adminMode As Boolean = False) As String
-        Dim root As RegistryKey = CType(IIf(adminMode, Registry.LocalMachine, Registry.CurrentUser), RegistryKey)
+        Dim root As RegistryKey = If(adminMode, Registry.LocalMachine, Registry.CurrentUser)
 
         Dim regKey As RegistryKey = root.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", RegistryKeyPermissionCheck.ReadSubTree)
         Dim result As String = CStr(regKey.GetValue(gsTARGET_APP_NAME))
@@ -272,7 +272,7 @@ Module moduleStarterEditionConfiguration
     End Function
 
     Function M5SetRunValue(ByRef stringValue As String, Optional ByRef adminMode As Boolean = False) As Boolean
-        Dim root As RegistryKey = CType(IIf(adminMode, Registry.LocalMachine, Registry.CurrentUser), RegistryKey)
+        Dim root As RegistryKey = If(adminMode, Registry.LocalMachine, Registry.CurrentUser)
 
         Dim regKey As RegistryKey = root.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", RegistryKeyPermissionCheck.ReadWriteSubTree)
         Dim bResult As Boolean = True
@@ -339,16 +339,14 @@ Module moduleStarterEditionConfiguration
         M5QueryStringValue(applicationKey, "Rows", sScreenRows)
         M5QueryStringValue(applicationKey, "Columns", sScreenColumns)
 
-        bAutoStartWorkstation = CType(IIf(M5QueryLongValue(applicationKey, "Auto Start Workstation") <> 0, True, False), Boolean)
+        bAutoStartWorkstation = (M5QueryLongValue(applicationKey, "Auto Start Workstation") <> 0)
 
         M5QueryStringValue(applicationKey, "Smtp Server", sSmtpServer)
         uwSmtpPort = CType(M5QueryLongValue(applicationKey, "Smtp Port"), UShort)
 
-        Dim lTmp As Long = M5QueryLongValue(applicationKey, "Smtp SSL")
-        bEnableSsl = (lTmp <> 0)
-        lTmp = M5QueryLongValue(applicationKey, "Mail Message Options")
+        bEnableSsl = (M5QueryLongValue(applicationKey, "Smtp SSL") <> 0)
 
-        bHtmlMailFormat = ((lTmp And MessageOptions.MessageOptionHtmlOnly) <> MessageOptions.None)
+        bHtmlMailFormat = ((M5QueryLongValue(applicationKey, "Mail Message Options") And MessageOptions.MessageOptionHtmlOnly) <> MessageOptions.None)
 
         M5QueryStringValue(applicationKey, "Smtp Address", sFromAddress)
         M5QueryStringValue(applicationKey, "Smtp Username", sEmailUsername)
@@ -364,7 +362,7 @@ Module moduleStarterEditionConfiguration
             sEmailPassword = sEncryptedPassword
         End Try
 
-        bDisableSoftwareUpdates = CType(IIf(M5QueryLongValue(applicationKey, "Disable Software Updates") <> 0, True, False), Boolean)
+        bDisableSoftwareUpdates = (M5QueryLongValue(applicationKey, "Disable Software Updates") <> 0)
         M5QueryStringValue(applicationKey, "Check File System", sCheckFileSystem)
         M5QueryStringValue(applicationKey, "Static RWS Config", sStaticRWSConfig)
         M5QueryStringValue(applicationKey, "Fast Startup", sFastStartup)
@@ -372,7 +370,7 @@ Module moduleStarterEditionConfiguration
 
         applicationKey.Close()
 
-        bAutoStartServer = CType(IIf(String.IsNullOrEmpty(M5GetRunValue()), False, True), Boolean)
+        bAutoStartServer = Not String.IsNullOrEmpty(M5GetRunValue())
 
         If sDspReadSize = String.Empty Then sDspReadSize = gsDspReadSize
         If sDspWriteSize = String.Empty Then sDspWriteSize = gsDspWriteSize
@@ -419,7 +417,7 @@ Module moduleStarterEditionConfiguration
             If Not M5UpdateStringValue(applicationKey, "Rows", sScreenRows) Then Return False
             If Not M5UpdateStringValue(applicationKey, "Columns", sScreenColumns) Then Return False
 
-            If Not M5UpdateLongValue(applicationKey, "Auto Start Workstation", CType(IIf(bAutoStartWorkstation, 1, 0), Long)) Then Return False
+            If Not M5UpdateLongValue(applicationKey, "Auto Start Workstation", If(bAutoStartWorkstation, 1, 0)) Then Return False
             If Not M5UpdateStringValue(applicationKey, "Smtp Server", sSmtpServer) Then Return False
 
             If uwSmtpPort = DEFAULT_SMTP_PORT Then
@@ -427,13 +425,13 @@ Module moduleStarterEditionConfiguration
             End If
 
             If Not M5UpdateLongValue(applicationKey, "Smtp Port", uwSmtpPort) Then Return False
-            If Not M5UpdateLongValue(applicationKey, "Smtp SSL", CType(IIf(bEnableSsl, 1, 0), Long)) Then Return False
-            If Not M5UpdateLongValue(applicationKey, "Mail Message Options", CType(IIf(bHtmlMailFormat, 1, 0), Long)) Then Return False
+            If Not M5UpdateLongValue(applicationKey, "Smtp SSL", If(bEnableSsl, 1, 0)) Then Return False
+            If Not M5UpdateLongValue(applicationKey, "Mail Message Options", If(bHtmlMailFormat, 1, 0)) Then Return False
             If Not M5UpdateStringValue(applicationKey, "Smtp Address", sFromAddress) Then Return False
             If Not M5UpdateStringValue(applicationKey, "Smtp Username", sEmailUsername) Then Return False
             Dim sEncryptedPassword As String = Convert.ToBase64String(System.Text.Encoding.ASCII.GetBytes(sEmailPassword))
             If Not M5UpdateStringValue(applicationKey, "Smtp Password", sEncryptedPassword) Then Return False
-            If Not M5UpdateLongValue(applicationKey, "Disable Software Updates", CType(IIf(bDisableSoftwareUpdates, 1, 0), Long)) Then Return False
+            If Not M5UpdateLongValue(applicationKey, "Disable Software Updates", If(bDisableSoftwareUpdates, 1, 0)) Then Return False
             If Not M5UpdateStringValue(applicationKey, "Check File System", sCheckFileSystem) Then Return False
             If Not M5UpdateStringValue(applicationKey, "Static RWS Config", sStaticRWSConfig) Then Return False
             If Not M5UpdateStringValue(applicationKey, "Adapter", sAdapter) Then Return False
@@ -444,7 +442,7 @@ Module moduleStarterEditionConfiguration
             applicationKey.Close()
         End Try
 
-        Dim stringValue As String = CStr(IIf(bAutoStartServer, sDirectory + "\Exe\" + gsTARGET_APP_EXE, String.Empty))
+        Dim stringValue As String = If(bAutoStartServer, sDirectory + "\Exe\" + gsTARGET_APP_EXE, String.Empty)
 
         If Not M5SetRunValue(stringValue) Then
             Return False
