@@ -63,7 +63,7 @@ Partial Friend Class formSmtpSettings
         txtSmtpServer.Text = sSmtpServer
         SmtpPort = uwSmtpPort
         ' Port 0 or 25 shows the bare server, so opening and applying again saves the same values.
-        If (SmtpPort <> 0) And (SmtpPort <> 25) Then
+        If (SmtpPort <> 0) And (SmtpPort <> DEFAULT_SMTP_PORT) Then
             txtSmtpServer.Text &= ":" & SmtpPort.ToString
         End If
         txtFromAddress.Text = sFromAddress
@@ -88,7 +88,7 @@ Partial Friend Class formSmtpSettings
         ' so they close without asking.
         If Not OkayToExit And cmdApply.Enabled Then
             ' Answering No keeps the dialog open.
-            e.Cancel = IIf(MessageBox.Show("Your changes have not been saved.  Are you sure you want to exit?", "Confirm Exit", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No, True, False)
+            e.Cancel = MessageBox.Show("Your changes have not been saved.  Are you sure you want to exit?", "Confirm Exit", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No
         End If
         
     End Sub
@@ -98,13 +98,12 @@ Partial Friend Class formSmtpSettings
         If Not String.IsNullOrEmpty(txtSmtpServer.Text) And Not String.IsNullOrEmpty(txtFromAddress.Text) Then
 
             Dim sButtonText As String
-            Dim sWaitText As String = "Wait..."
             Dim sFailureReason As String = String.Empty
             ' Send runs on the UI thread and blocks, so the button shows "Wait..." and stays
             ' disabled until the result box is closed.
             Dim btnTest As Button = CType(sender, Button)
             sButtonText = btnTest.Text
-            btnTest.Text = sWaitText
+            btnTest.Text = "Wait..."
             btnTest.Enabled = False
 
             If CheckSmtpSettings(txtSmtpServer.Text, txtFromAddress.Text, txtUsername.Text, txtPassword.Text, CheckBoxSsl.Checked, sFailureReason) Then
@@ -180,11 +179,11 @@ Partial Friend Class formSmtpSettings
 
             ' The TLS flags are ORed into the existing value, so protocols already enabled stay
             ' on. This setting applies to the whole process, not only this client.
-            ServicePointManager.SecurityProtocol = ServicePointManager.SecurityProtocol Or SecurityProtocolType.Tls Or SecurityProtocolType.Tls11 Or SecurityProtocolType.Tls12 Or CType(12288, SecurityProtocolType)
+            ServicePointManager.SecurityProtocol = ServicePointManager.SecurityProtocol Or SecurityProtocolType.Tls Or SecurityProtocolType.Tls11 Or SecurityProtocolType.Tls12 Or SecurityProtocolType.Tls13
             mailClient.EnableSsl = enableSsl
 
             ' For port 0 or 25, the SmtpClient keeps its default port.
-            If (uwSmtpPort <> 0) And (uwSmtpPort <> 25) Then
+            If (uwSmtpPort <> 0) And (uwSmtpPort <> DEFAULT_SMTP_PORT) Then
 
                 mailClient.Port = uwSmtpPort
 
@@ -218,8 +217,7 @@ Partial Friend Class formSmtpSettings
                         .Body = "This is a test plain text formatted email message from the Zalviren Starter Edition Mail Setup application." & Environment.NewLine & Environment.NewLine & _
                             "Your mail settings are working correctly!"
                     End If
-                    Dim sToAddress As System.Net.Mail.MailAddressCollection = .To
-                    sToAddress.Add(TextBoxToAddress.Text)
+                    .To.Add(TextBoxToAddress.Text)
                     'put other recipients here if required, for tests not so much.
 
                 End With
@@ -258,11 +256,11 @@ Partial Friend Class formSmtpSettings
         '~ Search address string for port number, convert to int if found and return
         '=========================================================================================
 
-        Dim MyMatches As MatchCollection = Regex.Matches(smtpServerAddress, "(.*)\:(6553[0-5]|655[0-2]\d|65[0-4]\d\d|6[0-4]\d{3}|[1-5]\d{4}|[1-9]\d{0,3}|0)$")
-        If MyMatches.Count = 1 Then
+        Dim portMatches As MatchCollection = Regex.Matches(smtpServerAddress, "(.*)\:(6553[0-5]|655[0-2]\d|65[0-4]\d\d|6[0-4]\d{3}|[1-5]\d{4}|[1-9]\d{0,3}|0)$")
+        If portMatches.Count = 1 Then
 
-            smtpServerAddress = MyMatches(0).Groups(1).Value
-            uwSmtpPort = Convert.ToUInt16(MyMatches(0).Groups(2).Value)
+            smtpServerAddress = portMatches(0).Groups(1).Value
+            uwSmtpPort = Convert.ToUInt16(portMatches(0).Groups(2).Value)
             Return True
 
         End If
@@ -301,14 +299,14 @@ Partial Friend Class formSmtpSettings
         SmtpPort = 0
         GetSmtpPortFromAddress(sSmtpServer, SmtpPort)
 
-        ' IIf and Or evaluate every comparison. Any single difference makes this True.
-        Return IIf(sSmtpServer <> Zalviren.TalteTro.sSmtpServer, True, False) Or _
-               IIf(SmtpPort <> Zalviren.TalteTro.uwSmtpPort, True, False) Or _
-               IIf(txtFromAddress.Text <> Zalviren.TalteTro.sFromAddress, True, False) Or _
-               IIf(txtUsername.Text <> Zalviren.TalteTro.sEmailUsername, True, False) Or _
-               IIf(txtPassword.Text <> Zalviren.TalteTro.sEmailPassword, True, False) Or _
-               IIf(CheckBoxSsl.Checked <> Zalviren.TalteTro.bEnableSsl, True, False) Or _
-               IIf(CheckBoxHtmlFormat.Checked <> Zalviren.TalteTro.bHtmlMailFormat, True, False)
+        ' Or evaluates every comparison. Any single difference makes this True.
+        Return (sSmtpServer <> Zalviren.TalteTro.sSmtpServer) Or _
+               (SmtpPort <> Zalviren.TalteTro.uwSmtpPort) Or _
+               (txtFromAddress.Text <> Zalviren.TalteTro.sFromAddress) Or _
+               (txtUsername.Text <> Zalviren.TalteTro.sEmailUsername) Or _
+               (txtPassword.Text <> Zalviren.TalteTro.sEmailPassword) Or _
+               (CheckBoxSsl.Checked <> Zalviren.TalteTro.bEnableSsl) Or _
+               (CheckBoxHtmlFormat.Checked <> Zalviren.TalteTro.bHtmlMailFormat)
 
     End Function
 
