@@ -20,10 +20,10 @@ Friend Class formWorkstationSettings
 	''' </summary>
 	Private Function FieldsHaveChanged() As Boolean
 		
-        Return CBool(IIf(Not (CheckBoxAutoStartWorkstation.Checked = bAutoStartWorkstation), True, False)) Or _
-               CBool(IIf(Not (txtColumns.Text = sScreenColumns), True, False)) Or _
-               CBool(IIf(Not (txtRows.Text = sScreenRows), True, False)) Or _
-               CBool(IIf(Not (CheckBoxNoRelocate.Checked = bNoRelocate), True, False))
+        Return (CheckBoxAutoStartWorkstation.Checked <> bAutoStartWorkstation) Or _
+               (txtColumns.Text <> sScreenColumns) Or _
+               (txtRows.Text <> sScreenRows) Or _
+               (CheckBoxNoRelocate.Checked <> bNoRelocate)
 	End Function
 	
 	Private Sub formWorkstationSettings_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
@@ -38,7 +38,7 @@ Friend Class formWorkstationSettings
 		
 		CheckBoxAutoStartWorkstation.Checked = bAutoStartWorkstation
         ' The stored value counts as checked when it is "1" or "yes" in any letter case.
-        CheckBoxNoRelocate.Checked = IIf((sNoRelocate = "1") Or (StrComp(sNoRelocate, "yes", CompareMethod.Text) = 0), True, False)
+        CheckBoxNoRelocate.Checked = (sNoRelocate = "1") Or (StrComp(sNoRelocate, "yes", CompareMethod.Text) = 0)
 		bNoRelocate = CheckBoxNoRelocate.Checked
 		' Setting the boxes and checkboxes above raises their change handlers, which may have
 		' enabled Apply, so Apply is switched off again here.
@@ -47,33 +47,31 @@ Friend Class formWorkstationSettings
 	End Sub
 	
 	Private Sub txtRows_Validating(ByVal Sender As Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs)
-		Dim Cancel As Boolean = eventArgs.Cancel
 		' An empty box returns early and leaves Cancel as it was.
 		If Not IsNumeric(txtRows.Text) Or Val(txtRows.Text) > glMaximumRows Or (Val(txtRows.Text) < 5 And (Not Val(txtRows.Text) = 0)) Then
-			If CStr(txtRows.Text) = CStr("") Then
+			If txtRows.Text = "" Then
 				Exit Sub
 			End If
 			If Not bLoadingData Then
                 MsgBox("Screen Rows value out of range or invalid.  Please enter zero or a number between 5 and " & glMaximumRows.ToString & ".", MsgBoxStyle.Exclamation, "Invalid entry")
             End If
-			' An invalid entry is replaced with 9, selected for retyping, and the event is
+			' An invalid entry is replaced with the default, selected for retyping, and the event is
 			' cancelled.
-			txtRows.Text = "9"
+			txtRows.Text = gsDefaultRows
 			txtRows.SelectionStart = 0
 			txtRows.SelectionLength = Len(txtRows.Text)
 			txtRows.Focus()
-			Cancel = True
+			eventArgs.Cancel = True
 		Else
-			Cancel = False
+			eventArgs.Cancel = False
 		End If
-		eventArgs.Cancel = Cancel
 	End Sub
 	
 	Private Sub txtRows_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtRows.KeyPress
-		' Only digits and backspace (character 8) get through; any other key becomes Chr(0) and is
+		' Only digits and backspace get through; any other key becomes a null character and is
 		' dropped.
-		If Not IsNumeric(eventArgs.KeyChar) And Not eventArgs.KeyChar = Convert.ToChar(8) Then
-			eventArgs.KeyChar = Chr(0)
+		If Not IsNumeric(eventArgs.KeyChar) And Not eventArgs.KeyChar = ControlChars.Back Then
+			eventArgs.KeyChar = ControlChars.NullChar
 		End If
 	End Sub
 	
@@ -82,28 +80,26 @@ Friend Class formWorkstationSettings
 	End Sub
 	
 	Private Sub txtColumns_Validating(ByVal Sender As Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs)
-		Dim Cancel As Boolean = eventArgs.Cancel
         If Not IsNumeric(txtColumns.Text) Or Val(txtColumns.Text) > glMaximumColumns Or (Val(txtColumns.Text) < 7 And (Not Val(txtColumns.Text) = 0)) Then
-			If CStr(txtColumns.Text) = CStr("") Then
+			If txtColumns.Text = "" Then
 				Exit Sub
 			End If
 			If Not bLoadingData Then
                 MsgBox("Screen Columns value out of range or invalid.  Please enter zero or a number between 7 and " & glMaximumColumns.ToString & ".", MsgBoxStyle.Exclamation, "Invalid entry")
             End If
-			txtColumns.Text = "14"
+			txtColumns.Text = gsDefaultColumns
 			txtColumns.SelectionStart = 0
 			txtColumns.SelectionLength = Len(txtColumns.Text)
 			txtColumns.Focus()
-			Cancel = True
+			eventArgs.Cancel = True
 		Else
-			Cancel = False
+			eventArgs.Cancel = False
 		End If
-		eventArgs.Cancel = Cancel
 	End Sub
 	
 	Private Sub txtColumns_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtColumns.KeyPress
-		If Not IsNumeric(eventArgs.KeyChar) And Not eventArgs.KeyChar = Convert.ToChar(8) Then
-			eventArgs.KeyChar = Chr(0)
+		If Not IsNumeric(eventArgs.KeyChar) And Not eventArgs.KeyChar = ControlChars.Back Then
+			eventArgs.KeyChar = ControlChars.NullChar
 		End If
 	End Sub
 	
@@ -150,7 +146,7 @@ Friend Class formWorkstationSettings
     Private Sub formWorkstationSettings_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Answering No cancels the close and keeps the dialog open.
         If OkayToExit = False And cmdApply.Enabled = True Then
-            e.Cancel = IIf(MessageBox.Show("Your changes have not been saved.  Are you sure you want to exit?", "Confirm Exit", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.No, True, False)
+            e.Cancel = MessageBox.Show("Your changes have not been saved.  Are you sure you want to exit?", "Confirm Exit", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.No
         End If
     End Sub
 End Class
