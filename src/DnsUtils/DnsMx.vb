@@ -72,8 +72,7 @@ Namespace DnsUtils
                     ' consulted; with three hosts each comes back with chance 1/3.
                     If allValues.Length > 1 Then
                         Dim r As New Random()
-                        Dim value As String = allValues(r.Next(0, allValues.Length))
-                        Return value
+                        Return allValues(r.Next(0, allValues.Length))
                     Else
                         ' An empty array makes this index throw, and the Catch below turns that
                         ' into Nothing.
@@ -81,14 +80,14 @@ Namespace DnsUtils
                     End If
                 End If
             Catch
-                'Burry Dns exception
+                'Bury Dns exception
             End Try
             ' Callers get Nothing when the query fails, throws or finds no record.
             Return Nothing
         End Function
 
         ''' <summary>
-        ''' Query a domain for all the MX records, the
+        ''' Queries a domain for all of its MX records.
         ''' </summary>
         Public Shared Overloads Function GetMXRecords(domain As String) As String()
             Return GetMXRecords(domain, QueryOptions.DNS_QUERY_BYPASS_CACHE)
@@ -126,12 +125,9 @@ Namespace DnsUtils
                     MxRec = New MXRecord()
                 End If
 
-                ' Only records of type 15, DNS_TYPE_MX, are kept; other records in the list are
-                ' skipped.
-                If MxRec.wType = 15 Then
-                    Dim ptrName As String = Marshal.PtrToStringAuto(MxRec.pNameExchange)
-
-                    list.Add(ptrName)
+                ' Only records of type DNS_TYPE_MX are kept; other records in the list are skipped.
+                If MxRec.wType = QueryTypes.DNS_TYPE_MX Then
+                    list.Add(Marshal.PtrToStringAuto(MxRec.pNameExchange))
                 End If
                 ptrCurrent = MxRec.pNext
             End While
@@ -139,8 +135,7 @@ Namespace DnsUtils
             ' All names are copied into managed strings before the native list is released. Free
             ' type 1 releases every record of the list and its strings.
             DnsRecordListFree(ptrDefault, 1)
-            Dim array As String() = DirectCast(list.ToArray(GetType(String)), String())
-            Return array
+            Return DirectCast(list.ToArray(GetType(String)), String())
         End Function
 
 #End Region
